@@ -62,7 +62,7 @@ Namespace My
         
         <Global.System.Configuration.UserScopedSettingAttribute(),  _
          Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.Configuration.DefaultSettingValueAttribute("0, 0")>  _
+         Global.System.Configuration.DefaultSettingValueAttribute("952, 577")>  _
         Public Property UploaderSize() As Global.System.Drawing.Size
             Get
                 Return CType(Me("UploaderSize"),Global.System.Drawing.Size)
@@ -156,4 +156,17 @@ Namespace My
             End Set
         End Property
     End Class
+    
+    <Global.Microsoft.VisualBasic.HideModuleNameAttribute(),  _
+     Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+     Global.System.Runtime.CompilerServices.CompilerGeneratedAttribute()>  _
+    Friend Module MySettingsProperty
+        
+        <Global.System.ComponentModel.Design.HelpKeywordAttribute("My.Settings")>  _
+        Friend ReadOnly Property Settings() As Global.ZalviVia.My.MySettings
+            Get
+                Return Global.ZalviVia.My.MySettings.Default
+            End Get
+        End Property
+    End Module
 End Namespace
