@@ -11,7 +11,7 @@ Public Class frmAuthenticate
     Dim f As FlickrNet.Flickr = New Flickr(frmMain.txtAPIKey.Text, frmMain.txtSharedSecret.Text)
     frob = f.AuthGetFrob
     Dim url As String = f.AuthCalcUrl(frob, AuthLevel.Write)
-    System.Diagnostics.Process.Start(url)
+    StartWithDefaultProgram(New ProcessStartInfo(url))
     cmdStep1.Enabled = False
     cmdStep2.Enabled = True
 

@@ -295,7 +295,7 @@ Public Class frmMain
                 lvCurrentImage.Dispose()
 
                 'Add the image path
-                treFiles.Nodes.Add(psFileName, psFileName.Remove(0, psFileName.LastIndexOfAny("\") + 1))
+                treFiles.Nodes.Add(psFileName, psFileName.Remove(0, psFileName.LastIndexOf(IO.Path.DirectorySeparatorChar) + 1))
                 ' The node key and Name hold the full path, which is what preview, upload and open
                 ' read. The text shown is only the part after the last backslash, so
                 ' "C:\Pics\cat.jpg" shows "cat.jpg". The key also lets InTree skip a path already
@@ -342,14 +342,14 @@ Public Class frmMain
                         lsDirectories = .GetDirectories
                         ' Appends a backslash only when it is missing, so a drive root like "C:\"
                         ' is not doubled.
-                        If psFileName.EndsWith("\") Then lsCurrentDirectory = psFileName Else lsCurrentDirectory = psFileName & "\"
+                        If psFileName.EndsWith(IO.Path.DirectorySeparatorChar) Then lsCurrentDirectory = psFileName Else lsCurrentDirectory = psFileName & IO.Path.DirectorySeparatorChar
 
                         'Add the files of this directory
                         lnCurrentEnd = lvFiles.GetLength(0) - 1
                         For lnCurrent = 0 To lnCurrentEnd
 
                             'This only adds the current file -- no recursion takes place
-                            lsFailures = lsFailures & AddFile(lsCurrentDirectory & lvFiles(lnCurrent).ToString, 2)
+                            lsFailures = lsFailures & AddFile(lsCurrentDirectory & lvFiles(lnCurrent).Name, 2)
                             ' The count restarts for every folder visited, so the status shows
                             ' progress within the current folder only.
                             StatusLoading(lnCurrent + 1, lnCurrentEnd + 1)
@@ -366,9 +366,9 @@ Public Class frmMain
                             ' With flag 0, subfolders are passed with flag 2. They fail as images
                             ' and are then not parsed, so they are skipped without a report.
                             If phRecurseDirectories = 0 Then
-                                lsFailures = lsFailures & AddFile(lsCurrentDirectory & lvCurrentDir.ToString, 2)
+                                lsFailures = lsFailures & AddFile(lsCurrentDirectory & lvCurrentDir.Name, 2)
                             Else
-                                lsFailures = lsFailures & AddFile(lsCurrentDirectory & lvCurrentDir.ToString, phRecurseDirectories)
+                                lsFailures = lsFailures & AddFile(lsCurrentDirectory & lvCurrentDir.Name, phRecurseDirectories)
                             End If
 
                         Next lvCurrentDir
@@ -556,7 +556,7 @@ Public Class frmMain
             lvFile.StartInfo.FileName = treFiles.SelectedNode.Name
             lvFile.StartInfo.WindowStyle = ProcessWindowStyle.Normal
             lvFile.StartInfo.UseShellExecute = True
-            lvFile.Start()
+            StartWithDefaultProgram(lvFile.StartInfo)
 
         End If
 
