@@ -1,6 +1,3 @@
-Imports System.IO
-Imports System.Windows.Forms
-
 ' Shared by the tests: a temporary folder for photos and the FlickrNet stand-in's account, and a
 ' fake xdg-open first on PATH that records what the program asked the system to open.
 Friend Module Sandbox
@@ -15,6 +12,15 @@ Friend Module Sandbox
         Process.Start("chmod", "+x " & opener).WaitForExit()
         Environment.SetEnvironmentVariable("PATH", Root & ":" & Environment.GetEnvironmentVariable("PATH"))
     End Sub
+
+    ' What the fake xdg-open was last given, once it has run.
+    Friend Function WaitForOpened() As String
+        For attempt As Integer = 1 To 100
+            If File.Exists(Opened) Then Return File.ReadAllLines(Opened).Last()
+            Threading.Thread.Sleep(50)
+        Next
+        Return Nothing
+    End Function
 
     ' A new empty folder, and the stand-in's account pointed at a new one.
     Friend Function NewFolder() As String
@@ -39,10 +45,14 @@ Friend Module Sandbox
     ' Load reads the runner's command line as photo paths, so the message it shows is answered.
     Friend Function OpenMain(Optional ByVal main As ZalviVia.frmMain = Nothing) As ZalviVia.frmMain
         If main Is Nothing Then main = ZalviVia.My.MyProject.Forms.frmMain
-        LoadMessage = AnswerMessageBox()
+        LoadMessage = AnswerDialog()
         main.Show()
         Application.DoEvents()
         Return main
+    End Function
+
+    Friend Function Names(ByVal main As ZalviVia.frmMain) As String()
+        Return main.treFiles.Nodes.Cast(Of TreeNode).Select(Function(node) node.Text).ToArray()
     End Function
 
     ' Raises a control's event the way Windows Forms does, through its protected On method.
@@ -50,22 +60,32 @@ Friend Module Sandbox
         GetType(Control).GetMethod("On" & eventName, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic, Nothing, New Type() {args.GetType()}, Nothing).Invoke(target, New Object() {args})
     End Sub
 
-    ' Closes the next message box once it shows, and tells its text.
-    Friend Function AnswerMessageBox() As Func(Of String)
+    ' Answers the next modal dialog once it shows with its OK button, and tells what it said.
+    Friend Function AnswerDialog() As Func(Of String)
         Dim seen As String = Nothing
         Dim timer As New Timer With {.Interval = 50}
         AddHandler timer.Tick, Sub()
                                    For Each open As Form In Application.OpenForms
-                                       If open.GetType().Name.Contains("MessageBox") Then
-                                           seen = CStr(open.GetType().GetField("msgbox_text", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(open))
+                                       If open.Modal AndAlso open.Visible Then
                                            timer.Stop()
-                                           open.Close()
+                                           Dim message As Reflection.FieldInfo = open.GetType().GetField("msgbox_text", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic)
+                                           seen = If(message Is Nothing, open.Text, CStr(message.GetValue(open)))
+                                           FindButton(open, "OK").PerformClick()
                                            Exit For
                                        End If
                                    Next
                                End Sub
         timer.Start()
         Return Function() seen
+    End Function
+
+    Private Function FindButton(ByVal parent As Control, ByVal text As String) As Button
+        For Each child As Control In parent.Controls
+            If TypeOf child Is Button AndAlso child.Text = text Then Return child
+            Dim found As Button = FindButton(child, text)
+            If found IsNot Nothing Then Return found
+        Next
+        Return Nothing
     End Function
 
 End Module

@@ -1,6 +1,4 @@
-Imports System.Drawing
 Imports System.Reflection
-Imports Xunit
 
 Public Class StartTests
 
@@ -16,6 +14,34 @@ Public Class StartTests
             Assert.Equal("Ready...", main.panOperation.Text)
             Assert.Equal(New Size(264, 224), main.imgPreview.Image.Size)
             Assert.False(main.cmdUpload.Enabled)
+        Finally
+            main.Close()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub StartListsCommandLinePathsThatAreNeitherImagesNorFoldersInOneMessage()
+        NewFolder()
+        Dim main As ZalviVia.frmMain = OpenMain()
+        Try
+            ' The runner's own arguments, the test assembly first, are this process's command line.
+            Dim message As String = LoadMessage()
+            Assert.StartsWith("The following files could not be opened as images:" & vbCrLf, message)
+            Assert.Contains(vbCrLf & Environment.GetCommandLineArgs()(1) & vbCrLf, message & vbCrLf)
+            Assert.Equal(0, main.treFiles.GetNodeCount(False))
+        Finally
+            main.Close()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub AboutShowsItsMessage()
+        NewFolder()
+        Dim main As ZalviVia.frmMain = OpenMain()
+        Try
+            Dim about As Func(Of String) = AnswerDialog()
+            main.cmdAbout.PerformClick()
+            Assert.Equal("Copyright © 2006 - 2008 Jane Q. Sample", about())
         Finally
             main.Close()
         End Try
