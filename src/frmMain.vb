@@ -436,13 +436,15 @@ Public Class frmMain
     Private Sub treFiles_AfterSelect(ByVal sender As Object, ByVal e As System.Windows.Forms.TreeViewEventArgs) Handles treFiles.AfterSelect
 
         Dim lvException As Exception                            'Holds exception of old image that cannot be read
+        Dim lvPreviousImage As Image                            'Holds the preview being replaced
 
         Try
 
-            ' The previous preview is disposed before it is replaced, so its memory and file
-            ' handle are freed.
-            If Not imgPreview.Image Is Nothing Then imgPreview.Image.Dispose()
+            ' The previous preview is disposed once it is replaced, so its memory and file
+            ' handle are freed, and it stays on show when the new photo cannot be read.
+            lvPreviousImage = imgPreview.Image
             imgPreview.Image = New Bitmap(treFiles.SelectedNode.Name)
+            If Not lvPreviousImage Is Nothing Then lvPreviousImage.Dispose()
 
             'Populate the photoset information if it exists, else use defaults
             txtTitle.Text = treFiles.SelectedNode.Tag.Title

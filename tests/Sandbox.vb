@@ -51,6 +51,31 @@ Friend Module Sandbox
         Return main
     End Function
 
+    ' The stand-in's account as it stands on disk.
+    Friend Function Account() As Xml.Linq.XDocument
+        Return Xml.Linq.XDocument.Load(Path.Combine(Environment.GetEnvironmentVariable("FLICKRNET_ACCOUNT"), "account.xml"))
+    End Function
+
+    ' A token the stand-in's account issued, got the way Configure gets it.
+    Friend Function IssueToken() As String
+        Dim flickr As New FlickrNet.Flickr("key", "secret")
+        Dim frob As String = flickr.AuthGetFrob()
+        flickr.AuthCalcUrl(frob, FlickrNet.AuthLevel.Write)
+        Return flickr.AuthGetToken(frob).Token
+    End Function
+
+    ' Gives a photo its details the way a user does in the Photo Information box.
+    Friend Sub Describe(ByVal main As ZalviVia.frmMain, ByVal index As Integer, ByVal title As String, ByVal tags As String, ByVal description As String, ByVal privateToFriends As Boolean, ByVal photoset As String)
+        main.treFiles.SelectedNode = main.treFiles.Nodes(index)
+        main.txtTitle.Text = title
+        main.txtTags.Text = tags
+        main.txtDescription.Text = description
+        ' Clicking a public photo's Friends box makes it private and visible to friends.
+        If privateToFriends Then Raise(main.chkFriends, "Click", EventArgs.Empty)
+        main.cboPhotoset.Text = photoset
+        Raise(main.cboPhotoset, "Leave", EventArgs.Empty)
+    End Sub
+
     Friend Function Names(ByVal main As ZalviVia.frmMain) As String()
         Return main.treFiles.Nodes.Cast(Of TreeNode).Select(Function(node) node.Text).ToArray()
     End Function
