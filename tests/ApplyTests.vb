@@ -4,10 +4,7 @@ Public Class ApplyTests
     Private Function ThreePhotos() As ZalviVia.frmMain
         Dim folder As String = NewFolder()
         Dim main As ZalviVia.frmMain = OpenMain()
-        For Each name As String In {"a.png", "b.png", "c.png"}
-            main.AddFile(NewPhoto(folder, name))
-        Next
-        main.DefaultImage()
+        AddPhotos(main, folder, "a.png", "b.png", "c.png")
         Describe(main, 2, "Third", "own-c", "", False, "")
         Describe(main, 1, "Second", "own-b", "", False, "")
         Describe(main, 0, "Shared", "own-a", "about", True, "Trip")

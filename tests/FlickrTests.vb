@@ -9,8 +9,7 @@ Public Class FlickrTests
         Dim configure As New ZalviVia.frmAuthenticate
         Try
             main.txtAuthToken.Text = ""
-            main.AddFile(NewPhoto(folder, "cat.png"))
-            main.DefaultImage()
+            AddPhotos(main, folder, "cat.png")
             configure.Show()
             File.Delete(Opened)
             configure.cmdStep1.PerformClick()
@@ -55,9 +54,7 @@ Public Class FlickrTests
         Dim main As ZalviVia.frmMain = OpenMain()
         Try
             main.txtAuthToken.Text = IssueToken()
-            main.AddFile(NewPhoto(folder, "a.png"))
-            main.AddFile(NewPhoto(folder, "b.png"))
-            main.DefaultImage()
+            AddPhotos(main, folder, "a.png", "b.png")
             Describe(main, 0, "Alpha", "one", "first", False, "Trip")
             Describe(main, 1, "Beta", "two", "second", True, "Trip")
             main.cmdUpload.PerformClick()
@@ -70,8 +67,7 @@ Public Class FlickrTests
             Assert.Equal(photos.Select(Function(photo) photo.Attribute("id").Value), trip.Elements("photo").Select(Function(photo) photo.Attribute("id").Value))
 
             main.mnuContextRemoveAll.PerformClick()
-            main.AddFile(NewPhoto(folder, "c.png"))
-            main.DefaultImage()
+            AddPhotos(main, folder, "c.png")
             Describe(main, 0, "Gamma", "", "", False, "Trip")
             main.cmdUpload.PerformClick()
             Assert.Equal({"1", "2", "3"}, Account().Root.Elements("photoset").Single().Elements("photo").Select(Function(photo) photo.Attribute("id").Value))
@@ -87,8 +83,7 @@ Public Class FlickrTests
         Try
             IssueToken()
             main.txtAuthToken.Text = "not-issued"
-            main.AddFile(NewPhoto(folder, "a.png"))
-            main.DefaultImage()
+            AddPhotos(main, folder, "a.png")
             Describe(main, 0, "Alpha", "", "", False, "Trip")
             main.cmdUpload.PerformClick()
             Assert.Empty(Account().Root.Elements("photo"))
@@ -108,8 +103,7 @@ Public Class FlickrTests
         Dim main As ZalviVia.frmMain = OpenMain()
         Try
             main.txtAuthToken.Text = token
-            main.AddFile(NewPhoto(folder, "a.png"))
-            main.DefaultImage()
+            AddPhotos(main, folder, "a.png")
             main.cboPhotoset.Text = "Brand new"
             Raise(main.cboPhotoset, "Leave", EventArgs.Empty)
             main.cboPhotoset.Text = "Existing"

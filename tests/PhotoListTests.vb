@@ -62,9 +62,7 @@ Public Class PhotoListTests
         Dim folder As String = NewFolder()
         Dim main As ZalviVia.frmMain = OpenMain()
         Try
-            main.AddFile(NewPhoto(folder, "a.png"))
-            main.AddFile(NewPhoto(folder, "b.png"))
-            main.DefaultImage()
+            AddPhotos(main, folder, "a.png", "b.png")
             Describe(main, 0, "Title A", "tag-a", "Text A", False, "")
             main.treFiles.SelectedNode = main.treFiles.Nodes(1)
             Assert.Equal({"b", "", ""}, {main.txtTitle.Text, main.txtTags.Text, main.txtDescription.Text})
@@ -80,9 +78,7 @@ Public Class PhotoListTests
         Dim folder As String = NewFolder()
         Dim main As ZalviVia.frmMain = OpenMain()
         Try
-            main.AddFile(NewPhoto(folder, "a.png"))
-            main.AddFile(NewPhoto(folder, "b.png"))
-            main.DefaultImage()
+            AddPhotos(main, folder, "a.png", "b.png")
             Dim photo As Object = main.treFiles.Nodes(0).Tag
             Assert.Equal(CheckState.Indeterminate, main.chkFamily.CheckState)
 
@@ -115,10 +111,7 @@ Public Class PhotoListTests
         Dim main As ZalviVia.frmMain = OpenMain()
         Try
             main.txtAuthToken.Text = "token"
-            For Each name As String In {"a.png", "b.png", "c.png", "d.png", "e.png"}
-                main.AddFile(NewPhoto(folder, name))
-            Next
-            main.DefaultImage()
+            AddPhotos(main, folder, "a.png", "b.png", "c.png", "d.png", "e.png")
             Assert.True(main.cmdUpload.Enabled)
 
             main.treFiles.Nodes(1).Checked = False
@@ -179,8 +172,7 @@ Public Class PhotoListTests
         Try
             main.txtAuthToken.Text = "token"
             Assert.False(main.cmdUpload.Enabled)
-            main.AddFile(NewPhoto(folder, "a.png"))
-            main.DefaultImage()
+            AddPhotos(main, folder, "a.png")
             Assert.True(main.cmdUpload.Enabled)
             For Each credential As TextBox In {main.txtAPIKey, main.txtSharedSecret, main.txtAuthToken}
                 Dim kept As String = credential.Text

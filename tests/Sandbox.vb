@@ -80,6 +80,14 @@ Friend Module Sandbox
         Return main.treFiles.Nodes.Cast(Of TreeNode).Select(Function(node) node.Text).ToArray()
     End Function
 
+    ' Adds new photos of these names in the folder, as the command line does, and selects the first.
+    Friend Sub AddPhotos(ByVal main As ZalviVia.frmMain, ByVal folder As String, ByVal ParamArray names As String())
+        For Each name As String In names
+            main.AddFile(NewPhoto(folder, name))
+        Next
+        main.DefaultImage()
+    End Sub
+
     ' Raises a control's event the way Windows Forms does, through its protected On method.
     Friend Sub Raise(ByVal target As Control, ByVal eventName As String, ByVal args As EventArgs)
         GetType(Control).GetMethod("On" & eventName, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic, Nothing, New Type() {args.GetType()}, Nothing).Invoke(target, New Object() {args})
