@@ -9,11 +9,16 @@ Public Class frmAuthenticate
   Private Sub Step1Button_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdStep1.Click
 
     Dim f As FlickrNet.Flickr = New Flickr(frmMain.txtAPIKey.Text, frmMain.txtSharedSecret.Text)
-    frob = f.AuthGetFrob
-    Dim url As String = f.AuthCalcUrl(frob, AuthLevel.Write)
-    StartWithDefaultProgram(New ProcessStartInfo(url))
-    cmdStep1.Enabled = False
-    cmdStep2.Enabled = True
+
+    Try
+      frob = f.AuthGetFrob
+      Dim url As String = f.AuthCalcUrl(frob, AuthLevel.Write)
+      StartWithDefaultProgram(New ProcessStartInfo(url))
+      cmdStep1.Enabled = False
+      cmdStep2.Enabled = True
+    Catch fe As FlickrNet.FlickrException
+      MessageBox.Show("Authentication failed!" & vbCrLf & fe.Message, "Error", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+    End Try
 
   End Sub
 

@@ -312,7 +312,7 @@ Public Class frmMain
                 ' "cat.jpg" (length 7, dot at 3, 3 > 1) gives title "cat", and "photo.jpeg" gives
                 ' "photo". "archive.backup" (dot at 7, not > 8) keeps the empty title from
                 ' PhotoData.
-                If lhTagStart > treFiles.Nodes(psFileName).Text.Length - 6 Then
+                If lhTagStart >= 0 And lhTagStart > treFiles.Nodes(psFileName).Text.Length - 6 Then
 
                     treFiles.Nodes(psFileName).Tag.Title = treFiles.Nodes(psFileName).Text.Remove(lhTagStart, treFiles.Nodes(psFileName).Text.Length - lhTagStart)
 
@@ -454,8 +454,8 @@ Public Class frmMain
 
             ' Setting the option buttons fires their CheckedChanged handlers. These write
             ' PrivatePhoto back to this node and reset the Friends/Family boxes (unchecked for
-            ' private, indeterminate for public). The two lines below must run after them so the
-            ' stored values are what the boxes show.
+            ' private, indeterminate for public, which also clears the node's flags). The two lines
+            ' below must run after them so the stored values are what the boxes show.
             optPrivate.Checked = treFiles.SelectedNode.Tag.PrivatePhoto
             optPublic.Checked = Not treFiles.SelectedNode.Tag.PrivatePhoto
 
@@ -561,6 +561,8 @@ Public Class frmMain
             StartWithDefaultProgram(lvFile.StartInfo)
 
         End If
+
+        lvFile.Dispose()
 
     End Sub
 
@@ -996,6 +998,11 @@ Public Class frmMain
 
             Next fhCurrent
 
+            'Report the photos that could not be uploaded
+            If lsFailures.Length > 0 Then
+                MessageBox.Show("Errors occured while uploading." + lsFailures, "Error", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+            End If
+
         Catch ex As Exception
 
             'Report the error
@@ -1145,10 +1152,12 @@ Public Class frmMain
         'If checked, restore addition setting overwrites
         If optPublic.Checked Then
 
-            ' Indeterminate shows the Friends/Family options as not applying to a public photo.
-            ' The stored flags are left as they are.
+            ' Indeterminate shows the Friends/Family options as not applying to a public photo,
+            ' and their stored flags are cleared, as the boxes show when it turns private again.
             chkFamily.CheckState = CheckState.Indeterminate
             chkFriends.CheckState = CheckState.Indeterminate
+            SetPhotoData(treFiles.SelectedNode, 4, False)
+            SetPhotoData(treFiles.SelectedNode, 5, False)
 
         End If
 

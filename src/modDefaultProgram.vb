@@ -9,7 +9,7 @@ Module modDefaultProgram
             pvStartInfo.FileName = "xdg-open"
         End If
 
-        Process.Start(pvStartInfo)
+        Process.Start(pvStartInfo)?.Dispose()
 
     End Sub
 

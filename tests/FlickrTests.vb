@@ -27,13 +27,19 @@ Public Class FlickrTests
     End Sub
 
     <Fact>
-    Public Sub ConfigureSaysSoWhenTheFrobWasNotIssuedAndStartsAgainAtStepOne()
+    Public Sub ConfigureSaysSoWhenAStepFailsAndStartsAgainAtStepOne()
         NewFolder()
         Dim main As ZalviVia.frmMain = OpenMain()
         Dim configure As New ZalviVia.frmAuthenticate
         Try
             main.txtAuthToken.Text = "earlier"
             configure.Show()
+            main.txtAPIKey.Text = ""
+            Dim refusal As Func(Of String) = AnswerDialog()
+            configure.cmdStep1.PerformClick()
+            Assert.Equal("Authentication failed!" & vbCrLf & "An API key is required.", refusal())
+            Assert.False(configure.cmdStep2.Enabled)
+            main.txtAPIKey.Text = "key"
             configure.cmdStep1.PerformClick()
             NewFolder()
             Dim failure As Func(Of String) = AnswerDialog()
@@ -77,7 +83,7 @@ Public Class FlickrTests
     End Sub
 
     <Fact>
-    Public Sub UploadWithATokenTheAccountDidNotIssueStoresNothing()
+    Public Sub UploadWithATokenTheAccountDidNotIssueStoresNothingAndSaysWhichPhotosFailed()
         Dim folder As String = NewFolder()
         Dim main As ZalviVia.frmMain = OpenMain()
         Try
@@ -85,7 +91,9 @@ Public Class FlickrTests
             main.txtAuthToken.Text = "not-issued"
             AddPhotos(main, folder, "a.png")
             Describe(main, 0, "Alpha", "", "", False, "Trip")
+            Dim failure As Func(Of String) = AnswerDialog()
             main.cmdUpload.PerformClick()
+            Assert.Equal("Errors occured while uploading." & vbCrLf & "Could not upload: a.png", failure())
             Assert.Empty(Account().Root.Elements("photo"))
             Assert.Empty(Account().Root.Elements("photoset"))
             Assert.Equal({"account.xml"}, Directory.GetFiles(Path.Combine(folder, "account")).Select(AddressOf Path.GetFileName))

@@ -96,10 +96,13 @@ Public Class PhotoListTests
             main.treFiles.SelectedNode = main.treFiles.Nodes(0)
             Assert.Equal({CheckState.Unchecked, CheckState.Checked}, {main.chkFamily.CheckState, main.chkFriends.CheckState})
 
-            ' Public shows both boxes as not applying and leaves the stored flags.
+            ' Public shows both boxes as not applying, and private again shows them and the
+            ' stored flags off.
             main.optPublic.Checked = True
             Assert.Equal({CheckState.Indeterminate, CheckState.Indeterminate}, {main.chkFamily.CheckState, main.chkFriends.CheckState})
-            Assert.Equal({False, False, True}, {photo.PrivatePhoto, photo.Family, photo.Friends})
+            main.optPrivate.Checked = True
+            Assert.Equal({CheckState.Unchecked, CheckState.Unchecked}, {main.chkFamily.CheckState, main.chkFriends.CheckState})
+            Assert.Equal({True, False, False}, {photo.PrivatePhoto, photo.Family, photo.Friends})
         Finally
             main.Close()
         End Try
