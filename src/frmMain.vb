@@ -297,7 +297,7 @@ Public Class frmMain
                 'Add the image path
                 treFiles.Nodes.Add(psFileName, psFileName.Remove(0, psFileName.LastIndexOf(IO.Path.DirectorySeparatorChar) + 1))
                 ' The node key and Name hold the full path, which is what preview, upload and open
-                ' read. The text shown is only the part after the last backslash, so
+                ' read. The text shown is only the part after the last directory separator, so
                 ' "C:\Pics\cat.jpg" shows "cat.jpg". The key also lets InTree skip a path already
                 ' in the list.
                 treFiles.Nodes(psFileName).Name = psFileName
@@ -340,8 +340,8 @@ Public Class frmMain
                         'Declare folder variables
                         lvFiles = .GetFiles
                         lsDirectories = .GetDirectories
-                        ' Appends a backslash only when it is missing, so a drive root like "C:\"
-                        ' is not doubled.
+                        ' Appends a directory separator only when it is missing, so a drive root like
+                        ' "C:\" is not doubled.
                         If psFileName.EndsWith(IO.Path.DirectorySeparatorChar) Then lsCurrentDirectory = psFileName Else lsCurrentDirectory = psFileName & IO.Path.DirectorySeparatorChar
 
                         'Add the files of this directory
