@@ -142,7 +142,7 @@ Public Class frmMain
 
         Dim lsDroppedFiles() As String      'Declare dropped files dynamic array
         Dim lhLastDroppedFile As Integer    'Declare number of dropped files
-        Dim lnLeaveAfterDone As Integer     'Declare loop iterator
+        Dim lnCurrent As Integer            'Declare loop iterator
         Dim lhRecursion As Short            'Declare recursion flag variable
         Dim lsFailures As String            'Declare list of failed names that could not be added
 
@@ -167,12 +167,12 @@ Public Class frmMain
                 lhRecursion = 0
             End If
             'Cycle through every item that is dropped
-            For lnLeaveAfterDone = 0 To lhLastDroppedFile
+            For lnCurrent = 0 To lhLastDroppedFile
 
                 ' Each failure entry starts with a line break, so the message lists one name per
                 ' line.
-                lsFailures = lsFailures & AddFile(lsDroppedFiles(lnLeaveAfterDone), lhRecursion)
-                StatusLoading(lnLeaveAfterDone + 1, lhLastDroppedFile + 1)
+                lsFailures = lsFailures & AddFile(lsDroppedFiles(lnCurrent), lhRecursion)
+                StatusLoading(lnCurrent + 1, lhLastDroppedFile + 1)
 
             Next
 
@@ -187,20 +187,20 @@ Public Class frmMain
     End Sub
 
     'Function ResizeDimensions() determines the correct dimensions for the preview picturebox
-    Public Function ResizeDimensions(ByVal pvImageSize As Size, ByVal pvNewSize As Size, Optional ByVal psAdaptive As Boolean = True) As Size
+    Public Function ResizeDimensions(ByVal pvImageSize As Size, ByVal pvNewSize As Size, Optional ByVal pfAdaptive As Boolean = True) As Size
 
         ' Returns the largest size with the image's aspect ratio that fits pvNewSize. Example: an
         ' 800x600 image in 264x224 gives ratio 1.333. Since 224*1.333 = 299 exceeds 264, the width
-        ' is capped, giving 264x198. With psAdaptive the same fit is also computed for the
+        ' is capped, giving 264x198. With pfAdaptive the same fit is also computed for the
         ' container turned sideways (224x264, giving 224x168), and the larger area wins: 52272
         ' beats 37632, so 264x198 is returned.
         Dim lnInverseAspectRatio As Double  'Holds the aspect ratio of the source image
         Dim lvSquareFit As Size             'Holds size for the standard fit
         Dim lvPortraitFit As Size           'Holds size for the admitted flipped fit
 
-        'If psAdaptive, a switch will occur depending on what style of image is fit best
+        'If pfAdaptive, a switch will occur depending on what style of image is fit best
         '   therefore recursion is necessary
-        If psAdaptive Then
+        If pfAdaptive Then
 
             'The inverse aspect ratio (useful for this application)
             lnInverseAspectRatio = pvImageSize.Width / pvImageSize.Height
@@ -272,7 +272,7 @@ Public Class frmMain
         Dim lnCurrent, lnCurrentEnd As Integer          'Holds loop current and end variables
         Dim lsCurrentDirectory As String                'Holds the current directory being recursed
         Dim lvFiles As IO.FileInfo()                    'Holds the list of files within the current directory
-        Dim lsDirectories As IO.DirectoryInfo()         'Holds the list of directories within the current directory
+        Dim lvDirectories As IO.DirectoryInfo()         'Holds the list of directories within the current directory
         Dim lvError As Exception                        'Holds issues with reading directory information
         Dim lvCurrentDir As IO.DirectoryInfo            'Temporary object for DirectoryInfo when recursing directories
         Dim lsFailures As String                        'List of failed names that could not be opened as images
@@ -339,7 +339,7 @@ Public Class frmMain
 
                         'Declare folder variables
                         lvFiles = .GetFiles
-                        lsDirectories = .GetDirectories
+                        lvDirectories = .GetDirectories
                         ' Appends a directory separator only when it is missing, so a drive root like
                         ' "C:\" is not doubled.
                         If psFileName.EndsWith(IO.Path.DirectorySeparatorChar) Then lsCurrentDirectory = psFileName Else lsCurrentDirectory = psFileName & IO.Path.DirectorySeparatorChar
@@ -361,7 +361,7 @@ Public Class frmMain
                         Next lnCurrent
 
                         'Add the directories of this directory
-                        For Each lvCurrentDir In lsDirectories
+                        For Each lvCurrentDir In lvDirectories
 
                             ' With flag 0, subfolders are passed with flag 2. They fail as images
                             ' and are then not parsed, so they are skipped without a report.
@@ -584,9 +584,9 @@ Public Class frmMain
     'Sub frmMain_Load() launches frmMain
     Private Sub frmMain_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
-        Dim lsCommandLinePaths() As String  'Declare dropped files dynamic array
-        Dim lhLastCLPath As Integer         'Declare number of dropped files
-        Dim lnLeaveAfterDone As Integer     'Declare loop iterator
+        Dim lsCommandLinePaths() As String  'Declare command-line paths array
+        Dim lhLastCLPath As Integer         'Declare last command-line path index
+        Dim lnCurrent As Integer            'Declare loop iterator
         Dim lhRecursion As Short            'Declare recursion flag variable
         Dim lsFailures As String            'Declare list of failed names that could not be added
 
@@ -634,10 +634,10 @@ Public Class frmMain
         End If
 
         'Cycle through every item that is given on the command line
-        For lnLeaveAfterDone = 1 To lhLastCLPath
+        For lnCurrent = 1 To lhLastCLPath
 
-            lsFailures = lsFailures & AddFile(lsCommandLinePaths(lnLeaveAfterDone), lhRecursion)
-            StatusLoading(lnLeaveAfterDone, lhLastCLPath)
+            lsFailures = lsFailures & AddFile(lsCommandLinePaths(lnCurrent), lhRecursion)
+            StatusLoading(lnCurrent, lhLastCLPath)
 
         Next
 
@@ -755,7 +755,7 @@ Public Class frmMain
         panDescription.Text = ""
 
         'Decide whether the popup options should be visible
-        EnableDisableCreateAlbum()
+        EnableDisableUpload()
 
     End Sub
 
@@ -778,7 +778,7 @@ Public Class frmMain
         panDescription.Text = "Dimensions: " & imgPreview.Image.Width.ToString & " x " & imgPreview.Image.Height.ToString & " pixels "
 
         'Decide whether the popup options should be visible
-        EnableDisableCreateAlbum()
+        EnableDisableUpload()
 
     End Sub
 
@@ -828,8 +828,8 @@ Public Class frmMain
 
     End Sub
 
-    'Sub EnableDisableCreateAlbum() will decide whether to enable cmdCreateAlbum
-    Public Sub EnableDisableCreateAlbum()
+    'Sub EnableDisableUpload() will decide whether to enable cmdUpload
+    Public Sub EnableDisableUpload()
 
         'Don't upload unless:
         '   *Images exist
@@ -926,12 +926,12 @@ Public Class frmMain
 
     End Sub
 
-    'Sub cmdCreateAlbum_Click() uploads the images to Flickr
-    Private Sub cmdCreateAlbum_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdUpload.Click
+    'Sub cmdUpload_Click() uploads the images to Flickr
+    Private Sub cmdUpload_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdUpload.Click
 
         Dim lsFailures As String = ""   'Holds failures of creating albums
         Dim lvFlickr As FlickrNet.Flickr    'Declare flickr instance
-        Dim fhCurrent, fhEnd As Integer     'Declares loop iteration veriables
+        Dim lnCurrent, lnCurrentEnd As Integer  'Declares loop iteration veriables
         Dim lsResponse As String            'Declares the response to the create operation
 
         ' The panels are disabled because DoEvents in the loop lets the UI run, and edits or
@@ -945,14 +945,14 @@ Public Class frmMain
             lvFlickr = New FlickrNet.Flickr(txtAPIKey.Text, txtSharedSecret.Text, txtAuthToken.Text)
             ' treFiles is sorted by text, so photos upload in file-name order, not the order they
             ' were added. The count is taken once before the loop.
-            fhEnd = treFiles.GetNodeCount(False) - 1
-            For fhCurrent = 0 To fhEnd
+            lnCurrentEnd = treFiles.GetNodeCount(False) - 1
+            For lnCurrent = 0 To lnCurrentEnd
 
                 'Make the associated real image visible
-                treFiles.SelectedNode = treFiles.Nodes(fhCurrent)
+                treFiles.SelectedNode = treFiles.Nodes(lnCurrent)
 
                 'Update the statusbar
-                StatusProcessing(fhCurrent + 1, fhEnd + 1)
+                StatusProcessing(lnCurrent + 1, lnCurrentEnd + 1)
 
                 'Allow UI redraw
                 Application.DoEvents()
@@ -962,23 +962,23 @@ Public Class frmMain
                 Try
 
                     'Upload the photo
-                    lsResponse = lvFlickr.UploadPicture(treFiles.Nodes(fhCurrent).Name, treFiles.Nodes(fhCurrent).Tag.Title, treFiles.Nodes(fhCurrent).Tag.Description, treFiles.Nodes(fhCurrent).Tag.Tags, Not treFiles.Nodes(fhCurrent).Tag.PrivatePhoto, treFiles.Nodes(fhCurrent).Tag.Family, treFiles.Nodes(fhCurrent).Tag.Friends)
+                    lsResponse = lvFlickr.UploadPicture(treFiles.Nodes(lnCurrent).Name, treFiles.Nodes(lnCurrent).Tag.Title, treFiles.Nodes(lnCurrent).Tag.Description, treFiles.Nodes(lnCurrent).Tag.Tags, Not treFiles.Nodes(lnCurrent).Tag.PrivatePhoto, treFiles.Nodes(lnCurrent).Tag.Family, treFiles.Nodes(lnCurrent).Tag.Friends)
 
                     'Upload it to its photoset
-                    If treFiles.Nodes(fhCurrent).Tag.Photoset.Length > 0 Then
+                    If treFiles.Nodes(lnCurrent).Tag.Photoset.Length > 0 Then
 
                         ' An empty id means the set exists neither among this session's created
                         ' sets nor on the account. Each lookup may list all of the account's
                         ' photosets, and this line and the next look it up twice.
-                        If SetExistsOnFlickr(treFiles.Nodes(fhCurrent).Tag.Photoset).Length > 0 Then
+                        If SetExistsOnFlickr(treFiles.Nodes(lnCurrent).Tag.Photoset).Length > 0 Then
 
                             'This set already exists on flickr, just add it
-                            lvFlickr.PhotosetsAddPhoto(SetExistsOnFlickr(treFiles.Nodes(fhCurrent).Tag.Photoset), lsResponse)
+                            lvFlickr.PhotosetsAddPhoto(SetExistsOnFlickr(treFiles.Nodes(lnCurrent).Tag.Photoset), lsResponse)
 
                         Else
 
                             'Otherwise, photoset must be created, update the id, then refresh the photosets
-                            UpdateId(lvFlickr.PhotosetsCreate(treFiles.Nodes(fhCurrent).Tag.Photoset, lsResponse).PhotosetId, treFiles.Nodes(fhCurrent).Tag.Photoset)
+                            UpdateId(lvFlickr.PhotosetsCreate(treFiles.Nodes(lnCurrent).Tag.Photoset, lsResponse).PhotosetId, treFiles.Nodes(lnCurrent).Tag.Photoset)
                             ' Creating a set needs a first photo, so the photo just uploaded
                             ' becomes its first member. UpdateId stores the new id with the
                             ' session entry, so the next photo naming the same set is added to it
@@ -992,11 +992,11 @@ Public Class frmMain
                 Catch ex As Exception
 
                     'This means the user probably updated an image/metadata to an already existing image at some step
-                    lsFailures = lsFailures & vbCrLf & "Could not upload: " & treFiles.Nodes(fhCurrent).Text
+                    lsFailures = lsFailures & vbCrLf & "Could not upload: " & treFiles.Nodes(lnCurrent).Text
 
                 End Try
 
-            Next fhCurrent
+            Next lnCurrent
 
             'Report the photos that could not be uploaded
             If lsFailures.Length > 0 Then
@@ -1024,22 +1024,22 @@ Public Class frmMain
 
     Public Sub UpdateId(ByVal psSetId As String, ByVal psTitle As String)
 
-        Dim phCurrentPosition As Integer    'Holds current position in search of element matching psTitle
+        Dim lnCurrentPosition As Integer    'Holds current position in search of element matching psTitle
 
         'See where in the list of newsets this title exists, then update the tag
-        For phCurrentPosition = 0 To fvNewPhotosets.Nodes.Count - 1
+        For lnCurrentPosition = 0 To fvNewPhotosets.Nodes.Count - 1
 
             'After finding a match, update the tag
-            If fvNewPhotosets.Nodes(phCurrentPosition).Text = psTitle Then
+            If fvNewPhotosets.Nodes(lnCurrentPosition).Text = psTitle Then
 
                 ' Only the first entry with this title gets the id. A title with no session entry
                 ' is left unrecorded.
-                fvNewPhotosets.Nodes(phCurrentPosition).Tag = psSetId
+                fvNewPhotosets.Nodes(lnCurrentPosition).Tag = psSetId
                 Exit For    'Don't waste time...
 
             End If
 
-        Next phCurrentPosition
+        Next lnCurrentPosition
 
     End Sub
 
@@ -1050,17 +1050,17 @@ Public Class frmMain
     ''' </summary>
     Public Sub CleanNewPhotosets()
 
-        Dim phCurrentPosition As Integer    'Holds current position in the list of new photosets
+        Dim lnCurrentPosition As Integer    'Holds current position in the list of new photosets
 
         'Remove any nodes from this list whose ID is now stored in the photosets collection
-        For phCurrentPosition = fvNewPhotosets.Nodes.Count - 1 To 0 Step -1
+        For lnCurrentPosition = fvNewPhotosets.Nodes.Count - 1 To 0 Step -1
 
             'Remove the current node if it has no ID or its photoset is now visible on Flickr
-            If (fvNewPhotosets.Nodes(phCurrentPosition).Tag = Nothing) Or (SetVisibleOnFlickr(fvNewPhotosets.Nodes(phCurrentPosition).Text).Length > 0) Then
-                fvNewPhotosets.Nodes(phCurrentPosition).Remove()
+            If (fvNewPhotosets.Nodes(lnCurrentPosition).Tag = Nothing) Or (SetVisibleOnFlickr(fvNewPhotosets.Nodes(lnCurrentPosition).Text).Length > 0) Then
+                fvNewPhotosets.Nodes(lnCurrentPosition).Remove()
             End If
 
-        Next phCurrentPosition
+        Next lnCurrentPosition
 
     End Sub
 
@@ -1169,7 +1169,7 @@ Public Class frmMain
     Private Sub txtAPIKey_txtSharedSecret_txtAuthToken_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtAPIKey.TextChanged, txtSharedSecret.TextChanged, txtAuthToken.TextChanged
 
         'Keep on/off status of the Upload button updated as API info is given
-        EnableDisableCreateAlbum()
+        EnableDisableUpload()
 
     End Sub
 
@@ -1220,7 +1220,7 @@ Public Class frmMain
     ''' </summary>
     Public Sub UpdatePhotosets()
 
-        Dim lvCurrent As Integer                                    'Holds iterator for photoset list
+        Dim liCurrent As Integer                                    'Holds iterator for photoset list
         Dim lvPhotosets As FlickrNet.Photosets = Nothing            'Holds the list of photosets
         Dim lvFlickr As FlickrNet.Flickr = _
             New FlickrNet.Flickr(txtAPIKey.Text, _
@@ -1237,12 +1237,12 @@ Public Class frmMain
             lvPhotosets = lvFlickr.PhotosetsGetList
 
             'Iterate entire photoset collection and add each to the combobox
-            For lvCurrent = 0 To lvPhotosets.PhotosetCollection.GetLength(0) - 1
+            For liCurrent = 0 To lvPhotosets.PhotosetCollection.GetLength(0) - 1
 
                 'Add the photoset to combobox
-                cboPhotoset.Items.Add(lvPhotosets.PhotosetCollection.GetValue(lvCurrent).Title)
+                cboPhotoset.Items.Add(lvPhotosets.PhotosetCollection.GetValue(liCurrent).Title)
 
-            Next lvCurrent
+            Next liCurrent
 
         Catch ex As Exception
 
@@ -1251,12 +1251,12 @@ Public Class frmMain
         End Try
 
         'Now add recently photosets for this session
-        For lvCurrent = 0 To fvNewPhotosets.Nodes.Count - 1
+        For liCurrent = 0 To fvNewPhotosets.Nodes.Count - 1
 
             'Add the list of new sets created independently of the Flickr API
-            cboPhotoset.Items.Add(fvNewPhotosets.Nodes(lvCurrent).Text)
+            cboPhotoset.Items.Add(fvNewPhotosets.Nodes(liCurrent).Text)
 
-        Next lvCurrent
+        Next liCurrent
 
     End Sub
 
