@@ -550,19 +550,17 @@ Public Class frmMain
     Private Sub imgPreview_DoubleClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles imgPreview.DoubleClick, mnuContextOpen.Click
 
         ' UseShellExecute opens the file with whatever program is associated with its type.
-        Dim lvFile As New Process() 'Hold the execution variables
+        Dim lvFile As New ProcessStartInfo() 'Hold the execution variables
 
         'Set the environment
         If Not treFiles.SelectedNode Is Nothing Then
 
-            lvFile.StartInfo.FileName = treFiles.SelectedNode.Name
-            lvFile.StartInfo.WindowStyle = ProcessWindowStyle.Normal
-            lvFile.StartInfo.UseShellExecute = True
-            StartWithDefaultProgram(lvFile.StartInfo)
+            lvFile.FileName = treFiles.SelectedNode.Name
+            lvFile.WindowStyle = ProcessWindowStyle.Normal
+            lvFile.UseShellExecute = True
+            StartWithDefaultProgram(lvFile)
 
         End If
-
-        lvFile.Dispose()
 
     End Sub
 
