@@ -4,15 +4,15 @@ Public Class frmMain
 
     '''''Private Classes''''''''''''''''''''''''''''''''''''''''''''''''''''''''''
 
+    ''' <summary>
+    ''' One PhotoData sits in the Tag of every treFiles node. Other code reaches these fields
+    ''' late-bound through Tag, so a renamed field breaks only at run time.
+    ''' </summary>
     Private Class PhotoData
 
         '''''Declare_Public_Variables''''''''''''''''''''''''''''''''''''''''''''
 
         Public Title As String                      'Holds photo title
-        ''' <summary>
-        ''' One PhotoData sits in the Tag of every treFiles node. Other code reaches these fields
-        ''' late-bound through Tag, so a renamed field breaks only at run time.
-        ''' </summary>
         Public Tags As String                       'Holds photo tags
         Public Description As String                'Holds photo description
         Public PrivatePhoto As Boolean              'Represents private/public
@@ -26,9 +26,9 @@ Public Class frmMain
         Public Sub New()
 
             'Initialize public variables
-            Title = ""
             ' Fields start as empty strings, not Nothing, so the Length tests on Photoset and the
             ' text box assignments work for photos never edited.
+            Title = ""
             Tags = ""
             Description = ""
             PrivatePhoto = False
